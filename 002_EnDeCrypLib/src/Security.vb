@@ -38,7 +38,7 @@ Public Class Security : Implements IDisposable
 			   &H0, &H0, &H0, &H0, &H0, _
 			   &H0, &H0, &H0})
 
-		If alg.GetType Is GetType(RijndaelManaged) Then
+		If TypeOf alg Is Rijndael OrElse TypeOf alg Is Aes Then
 			'AES
 			clearBytes = Decrypt(cipherBytes, crypto.GetBytes(32), crypto.GetBytes(16), alg)
 		ElseIf alg.GetType Is GetType(TripleDESCryptoServiceProvider) Then
@@ -121,7 +121,7 @@ Public Class Security : Implements IDisposable
 							   &H0, &H0, &H0, &H0, &H0, _
 							   &H0, &H0, &H0})
 
-		Return Decrypt(cipherData, crypto.GetBytes(32), crypto.GetBytes(16), alg)
+		Return Decrypt(cipherData, crypto.GetBytes(alg.KeySize \ 8), crypto.GetBytes(alg.BlockSize \ 8), alg)
 
 	End Function
 
@@ -176,7 +176,7 @@ Public Class Security : Implements IDisposable
 
 		Dim encryptedData As Byte()
 
-		If alg.GetType Is GetType(RijndaelManaged) Then
+		If TypeOf alg Is Rijndael OrElse TypeOf alg Is Aes Then
 			'AES
 			encryptedData = Encrypt(clearBytes, crypto.GetBytes(32), crypto.GetBytes(16), alg)
 		ElseIf alg.GetType Is GetType(TripleDESCryptoServiceProvider) Then
@@ -252,7 +252,7 @@ Public Class Security : Implements IDisposable
 							   &H0, &H0, &H0, &H0, &H0, _
 							   &H0, &H0, &H0})
 
-		Return Encrypt(clearData, crypto.GetBytes(32), crypto.GetBytes(16), alg)
+		Return Encrypt(clearData, crypto.GetBytes(alg.KeySize \ 8), crypto.GetBytes(alg.BlockSize \ 8), alg)
 
 	End Function
 

@@ -4,9 +4,10 @@ Public Class SecurityTests
 
     <Theory>
     <InlineData("Rijndael", 32, 16)>
+    <InlineData("AES", 32, 16)>
     <InlineData("TripleDES", 24, 8)>
     <InlineData("DES", 8, 8)>
-    Public Sub StringRoundTripUsesTheKeySizeOfEachAlgorithm(ByVal name As String, ByVal keySize As Integer, ByVal ivSize As Integer)
+    Public Sub PasswordRoundTripsUseTheKeySizeOfEachAlgorithm(ByVal name As String, ByVal keySize As Integer, ByVal ivSize As Integer)
         Dim alg As SymmetricAlgorithm = SymmetricAlgorithm.Create(name)
         Dim cipherText As String = Security.Encrypt("Attack at dawn", "p4ssword", alg)
 
@@ -22,6 +23,12 @@ Public Class SecurityTests
         Catch ex As CryptographicException
         End Try
         Assert.NotEqual("Attack at dawn", wrong)
+
+        Dim data As Byte() = {1, 2, 3, 4, 5, 6, 7, 8, 9, 10, 11, 12, 13, 14, 15, 16, 17}
+        Dim crypted As Byte() = Security.Encrypt(data, "p4ssword", SymmetricAlgorithm.Create(name))
+        Assert.NotEqual(data, crypted)
+        Assert.Equal(data, Security.Decrypt(crypted, "p4ssword", alg))
+        Assert.Equal(keySize, alg.Key.Length)
     End Sub
 
     <Fact>
@@ -40,15 +47,11 @@ Public Class SecurityTests
     End Sub
 
     <Fact>
-    Public Sub ByteArrayRoundTripWithPasswordAndWithKeyAndIV()
+    Public Sub ByteArrayRoundTripWithKeyAndIV()
         Dim data As Byte() = {1, 2, 3, 4, 5, 6, 7, 8, 9, 10, 11, 12, 13, 14, 15, 16, 17}
-        Dim crypted As Byte() = Security.Encrypt(data, "p4ssword", Rijndael.Create())
-        Assert.NotEqual(data, crypted)
-        Assert.Equal(data, Security.Decrypt(crypted, "p4ssword", Rijndael.Create()))
-
         Dim key(31) As Byte, iv(15) As Byte
         key(0) = 7 : iv(0) = 9
-        crypted = Security.Encrypt(data, key, iv, Rijndael.Create())
+        Dim crypted As Byte() = Security.Encrypt(data, key, iv, Rijndael.Create())
         Assert.NotEqual(data, crypted)
         Assert.Equal(data, Security.Decrypt(crypted, key, iv, Rijndael.Create()))
     End Sub
