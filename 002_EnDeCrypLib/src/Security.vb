@@ -82,12 +82,12 @@ Public Class Security : Implements IDisposable
 		' Read the input file, write it to the output file.
 		Dim bufferLen As Integer = 4096
 		Dim buffer(bufferLen - 1) As Byte
-		Dim byteArray As Integer
+		Dim bytesRead As Integer
 		' Read the file to the end of file
 		Do
-			byteArray = fsin.Read(buffer, 0, bufferLen)
-			cs.Write(buffer, 0, byteArray)
-		Loop While byteArray <> 0
+			bytesRead = fsin.Read(buffer, 0, bufferLen)
+			cs.Write(buffer, 0, bytesRead)
+		Loop While bytesRead <> 0
 
 		Try
 			' Close the stream objects.
